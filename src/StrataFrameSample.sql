@@ -1,0 +1,23 @@
+CREATE TABLE Customers (
+    cust_pk INTEGER PRIMARY KEY,
+    cust_Company NVARCHAR(150),
+    cust_Prefix NVARCHAR(20),
+    cust_FirstName NVARCHAR(60),
+    cust_MiddleName NVARCHAR(60),
+    cust_LastName NVARCHAR(60),
+    cust_Suffix NVARCHAR(20),
+    cust_Address1 NVARCHAR(150),
+    cust_Address2 NVARCHAR(150),
+    cust_City NVARCHAR(60),
+    cust_State NVARCHAR(128),
+    cust_Postal VARCHAR(20),
+    cust_Country NVARCHAR(120),
+    cust_Email VARCHAR(100),
+    cust_PhoneDay VARCHAR(20),
+    cust_PhoneDayType INTEGER,
+    cust_PhoneNight VARCHAR(20),
+    cust_PhoneNightType INTEGER,
+    cust_Created DATETIME,
+    cust_Version INTEGER,
+    cust_Bin BLOB
+);

@@ -1,0 +1,134 @@
+' Stand-in for the business-layer framework that CustomersBO is written on; that framework can't
+' be had here. Its data access hands the SQL on to SQLite (Microsoft.Data.Sqlite) in place of
+' SQL Server.
+Imports System.Runtime.Serialization
+Imports System.Text.RegularExpressions
+Imports Microsoft.Data.Sqlite
+
+Namespace MicroFour.StrataFrame.Business
+
+    ''' <summary>
+    ''' The base of a business object: the rows of one table, one of them current.
+    ''' </summary>
+    Public MustInherit Class BusinessLayer
+        Inherits Component
+
+        Private _DataTable As DataTable
+        Private _RequiredFields As New RequiredFieldsCollection()
+        Private _ParentRelationship As IBusinessParentRelationship
+
+        Public Event CheckRulesOnCurrentRow(ByVal e As CheckRulesEventArgs)
+        Public Event SetDefaultValues()
+
+        Public Sub New()
+            MyBase.New()
+        End Sub 'New
+
+        Protected Sub New(ByVal info As SerializationInfo, ByVal context As StreamingContext)
+            MyBase.New()
+        End Sub 'New
+
+        Protected MustOverride ReadOnly Property AllFieldNames() As String
+        Public MustOverride ReadOnly Property Database() As String
+        Public MustOverride ReadOnly Property PrimaryKeyFields() As String()
+        Public MustOverride ReadOnly Property TableName() As String
+        Public MustOverride ReadOnly Property TableSchema() As String
+        Protected MustOverride Function CreateTableSchema() As DataColumn()
+        Public MustOverride ReadOnly Property AllFieldsList() As List(Of String)
+        Public MustOverride ReadOnly Property FieldDbTypes() As Dictionary(Of String, DbType)
+        Public MustOverride ReadOnly Property FieldEnums() As BusinessLayerFieldEnumDictionary
+        Public MustOverride ReadOnly Property FieldLengths() As Dictionary(Of String, Integer)
+        Public MustOverride ReadOnly Property FieldNativeDbTypes() As Dictionary(Of String, Integer)
+        Public MustOverride ReadOnly Property FieldPermissionKeys() As Dictionary(Of String, String)
+        Public MustOverride Function GetFieldEnumType() As System.Type
+        Protected MustOverride Function CreateNewFieldSecurityEventArgs(ByVal Field As System.Enum, ByVal CustomField As String, ByVal PermissionKey As String, ByVal Perm As MicroFour.StrataFrame.Security.PermissionInfo) As CheckFieldSecurityEventArgsBase
+        Protected MustOverride Sub OnCheckFieldSecurity(ByVal e As CheckFieldSecurityEventArgsBase)
+        Protected MustOverride ReadOnly Property AreCustomDescriptorsEvaluated() As Boolean
+        Protected MustOverride ReadOnly Property PropertyDescriptors() As PropertyDescriptorDictionary
+
+        Public Overridable Property RequiredFields() As RequiredFieldsCollection
+            Get
+                Return _RequiredFields
+            End Get
+            Set(ByVal Value As RequiredFieldsCollection)
+                _RequiredFields = Value
+            End Set
+        End Property ' RequiredFields
+
+        Public Overridable Property ParentRelationship() As IBusinessParentRelationship
+            Get
+                Return _ParentRelationship
+            End Get
+            Set(ByVal Value As IBusinessParentRelationship)
+                _ParentRelationship = Value
+            End Set
+        End Property ' ParentRelationship
+
+        ''' <summary>
+        ''' The index of the current row; set it to walk the rows.
+        ''' </summary>
+        Public Property CurrentRowIndex() As Integer
+
+        ''' <summary>
+        ''' The number of rows loaded.
+        ''' </summary>
+        Public ReadOnly Property Count() As Integer
+            Get
+                If _DataTable Is Nothing Then Return 0
+                Return _DataTable.Rows.Count
+            End Get
+        End Property ' Count
+
+        Public ReadOnly Property CurrentRow() As DataRow
+            Get
+                Return _DataTable.Rows(CurrentRowIndex)
+            End Get
+        End Property ' CurrentRow
+
+        ''' <summary>
+        ''' Runs the SQL on the SQLite file named after Database in the working directory and loads
+        ''' its rows; T-SQL's SELECT TOP n becomes SQLite's LIMIT n. The first row becomes current.
+        ''' </summary>
+        Protected Sub FillDataTable(ByVal SqlText As String)
+            Dim Top As Match = Regex.Match(SqlText, "^\s*SELECT\s+TOP\s+(\d+)\s+(.*)$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+            If Top.Success Then SqlText = "SELECT " & Top.Groups(2).Value & " LIMIT " & Top.Groups(1).Value
+            Dim Table As DataTable = NewDataTable()
+            Using Connection As New SqliteConnection("Data Source=" & Database & ".db")
+                Connection.Open()
+                Using Command As New SqliteCommand(SqlText, Connection), Reader As SqliteDataReader = Command.ExecuteReader()
+                    While Reader.Read()
+                        Dim Row As DataRow = Table.NewRow()
+                        For Index As Integer = 0 To Reader.FieldCount - 1
+                            Row(Reader.GetName(Index)) = Reader.GetValue(Index)
+                        Next
+                        Table.Rows.Add(Row)
+                    End While
+                End Using
+            End Using
+            Table.AcceptChanges()
+            _DataTable = Table
+            CurrentRowIndex = 0
+        End Sub ' FillDataTable
+
+        ' NewDataTable
+        Private Function NewDataTable() As DataTable
+            Dim Table As New DataTable(TableName)
+            Table.Columns.AddRange(CreateTableSchema())
+            Return Table
+        End Function ' NewDataTable
+
+        Protected Sub AddBrokenRule(ByVal Field As System.Enum, ByVal ErrorMessage As String)
+        End Sub ' AddBrokenRule
+
+        Protected Sub AddBrokenRule(ByVal FieldName As String, ByVal ErrorMessage As String)
+        End Sub ' AddBrokenRule
+
+        Protected Sub AddBrokenRuleByKey(ByVal Field As System.Enum, ByVal ErrorMessageKey As String)
+        End Sub ' AddBrokenRuleByKey
+
+        Protected Sub AddBrokenRuleByKey(ByVal FieldName As String, ByVal ErrorMessageKey As String)
+        End Sub ' AddBrokenRuleByKey
+
+    End Class
+
+End Namespace
