@@ -11,6 +11,7 @@ Module Program
             Customers.CurrentRowIndex = Index
             Console.WriteLine("{0}: {1} {2}, {3}, {4}", Customers.cust_pk, Customers.cust_FirstName, Customers.cust_LastName, Customers.cust_Company, Customers.cust_Email)
         Next
+        Console.WriteLine("CheckRules: {0}", Customers.CheckRules())
     End Sub ' Main
 
 End Module

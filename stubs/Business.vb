@@ -75,6 +75,20 @@ Namespace MicroFour.StrataFrame.Business
         Inherits EventArgs
     End Class
 
+    ''' <summary>
+    ''' A rule that a field breaks, and its message.
+    ''' </summary>
+    Public Class BrokenRule
+
+        Public Sub New(ByVal FieldName As String, ByVal Message As String)
+            Me.FieldName = FieldName
+            Me.Message = Message
+        End Sub 'New
+
+        Public ReadOnly Property FieldName() As String
+        Public ReadOnly Property Message() As String
+    End Class
+
     Public Class CheckFieldSecurityEventArgsBase
         Inherits EventArgs
 

@@ -117,16 +117,59 @@ Namespace MicroFour.StrataFrame.Business
             Return Table
         End Function ' NewDataTable
 
+        ''' <summary>
+        ''' The rules that the last CheckRules found broken.
+        ''' </summary>
+        Public ReadOnly Property BrokenRules() As New List(Of BrokenRule)
+
+        ''' <summary>
+        ''' Appends a new row, makes it current and raises SetDefaultValues.
+        ''' </summary>
+        Public Sub Add()
+            If _DataTable Is Nothing Then _DataTable = NewDataTable()
+            _DataTable.Rows.Add(_DataTable.NewRow())
+            CurrentRowIndex = _DataTable.Rows.Count - 1
+            RaiseEvent SetDefaultValues()
+        End Sub ' Add
+
+        ''' <summary>
+        ''' Checks every row in turn: each required field must hold a value, and the
+        ''' CheckRulesOnCurrentRow handlers add their own rules. Returns True when no rule is broken.
+        ''' </summary>
+        Public Function CheckRules() As Boolean
+            BrokenRules.Clear()
+            Dim CurrentIndex As Integer = CurrentRowIndex
+            For Index As Integer = 0 To Count - 1
+                CurrentRowIndex = Index
+                For Each FieldName As String In RequiredFields
+                    Dim Value As Object = CurrentRow(FieldName)
+                    If IsDBNull(Value) OrElse (TypeOf Value Is String AndAlso CStr(Value) = "") Then
+                        AddBrokenRule(FieldName, FieldName & " is required.")
+                    End If
+                Next
+                RaiseEvent CheckRulesOnCurrentRow(New CheckRulesEventArgs())
+            Next
+            CurrentRowIndex = CurrentIndex
+            Return BrokenRules.Count = 0
+        End Function ' CheckRules
+
         Protected Sub AddBrokenRule(ByVal Field As System.Enum, ByVal ErrorMessage As String)
+            AddBrokenRule(Field.ToString(), ErrorMessage)
         End Sub ' AddBrokenRule
 
         Protected Sub AddBrokenRule(ByVal FieldName As String, ByVal ErrorMessage As String)
+            BrokenRules.Add(New BrokenRule(FieldName, ErrorMessage))
         End Sub ' AddBrokenRule
 
+        ''' <summary>
+        ''' The stand-in has no store of messages, so the key stands as the message.
+        ''' </summary>
         Protected Sub AddBrokenRuleByKey(ByVal Field As System.Enum, ByVal ErrorMessageKey As String)
+            AddBrokenRule(Field.ToString(), ErrorMessageKey)
         End Sub ' AddBrokenRuleByKey
 
         Protected Sub AddBrokenRuleByKey(ByVal FieldName As String, ByVal ErrorMessageKey As String)
+            AddBrokenRule(FieldName, ErrorMessageKey)
         End Sub ' AddBrokenRuleByKey
 
     End Class
