@@ -12,6 +12,10 @@ Module Program
             Console.WriteLine("{0}: {1} {2}, {3}, {4}", Customers.cust_pk, Customers.cust_FirstName, Customers.cust_LastName, Customers.cust_Company, Customers.cust_Email)
         Next
         Console.WriteLine("CheckRules: {0}", Customers.CheckRules())
+        If Customers.Count > 0 Then
+            Dim LastName As PropertyDescriptor = TypeDescriptor.GetProperties(Customers)("cust_LastName")
+            Console.WriteLine("{0} of the current customer, by its descriptor: {1}", LastName.Name, LastName.GetValue(Customers))
+        End If
     End Sub ' Main
 
 End Module

@@ -92,16 +92,42 @@ Namespace MicroFour.StrataFrame.Business
     Public Class CheckFieldSecurityEventArgsBase
         Inherits EventArgs
 
-        Public Sub New(ByVal Field As System.Enum, ByVal CustomField As String, ByVal PermissionKey As String, ByVal Perm As MicroFour.StrataFrame.Security.PermissionInfo)
+        Public Sub New(ByVal Field As System.Enum, ByVal CustomField As String, ByVal PermissionKey As String, ByVal Perm As PermissionInfo)
+            Me.Field = Field
+            Me.CustomField = CustomField
+            Me.PermissionKey = PermissionKey
+            Me.Permission = Perm
         End Sub 'New
+
+        Public ReadOnly Property Field() As System.Enum
+
+        ''' <summary>
+        ''' The name asked for, where it is no field of the business object.
+        ''' </summary>
+        Public ReadOnly Property CustomField() As String
+        Public ReadOnly Property PermissionKey() As String
+
+        ''' <summary>
+        ''' The permission on the field; a handler may change it.
+        ''' </summary>
+        Public Property Permission() As PermissionInfo
     End Class
 
     Public Class CheckFieldSecurityEventArgs(Of T)
         Inherits CheckFieldSecurityEventArgsBase
 
-        Public Sub New(ByVal Field As System.Enum, ByVal CustomField As String, ByVal PermissionKey As String, ByVal Perm As MicroFour.StrataFrame.Security.PermissionInfo)
+        Public Sub New(ByVal Field As System.Enum, ByVal CustomField As String, ByVal PermissionKey As String, ByVal Perm As PermissionInfo)
             MyBase.New(Field, CustomField, PermissionKey, Perm)
         End Sub 'New
+
+        ''' <summary>
+        ''' The field as the business object's field enum.
+        ''' </summary>
+        Public Shadows ReadOnly Property Field() As T
+            Get
+                Return CType(CObj(MyBase.Field), T)
+            End Get
+        End Property ' Field
     End Class
 
 End Namespace
@@ -116,6 +142,24 @@ Namespace MicroFour.StrataFrame.Security
         [ReadOnly]
         Denied
     End Enum
+
+    ''' <summary>
+    ''' A plain stand-in for the framework's security module: the signed-in user's permissions,
+    ''' by permission key, as a caller fills them.
+    ''' </summary>
+    Public NotInheritable Class CurrentUser
+
+        Public Shared ReadOnly Property Permissions() As New Dictionary(Of String, PermissionInfo)
+
+        ''' <summary>
+        ''' The user's permission for the key; denied where the user holds none.
+        ''' </summary>
+        Public Shared Function GetPermission(ByVal PermissionKey As String) As PermissionInfo
+            Dim Perm As PermissionInfo
+            If Permissions.TryGetValue(PermissionKey, Perm) Then Return Perm
+            Return PermissionInfo.Denied
+        End Function ' GetPermission
+    End Class
 
 End Namespace
 

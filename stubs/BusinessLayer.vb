@@ -10,6 +10,7 @@ Namespace MicroFour.StrataFrame.Business
     ''' <summary>
     ''' The base of a business object: the rows of one table, one of them current.
     ''' </summary>
+    <TypeDescriptionProvider(GetType(BusinessLayerTypeDescriptionProvider))>
     Public MustInherit Class BusinessLayer
         Inherits Component
 
@@ -41,10 +42,10 @@ Namespace MicroFour.StrataFrame.Business
         Public MustOverride ReadOnly Property FieldNativeDbTypes() As Dictionary(Of String, Integer)
         Public MustOverride ReadOnly Property FieldPermissionKeys() As Dictionary(Of String, String)
         Public MustOverride Function GetFieldEnumType() As System.Type
-        Protected MustOverride Function CreateNewFieldSecurityEventArgs(ByVal Field As System.Enum, ByVal CustomField As String, ByVal PermissionKey As String, ByVal Perm As MicroFour.StrataFrame.Security.PermissionInfo) As CheckFieldSecurityEventArgsBase
+        Protected MustOverride Function CreateNewFieldSecurityEventArgs(ByVal Field As System.Enum, ByVal CustomField As String, ByVal PermissionKey As String, ByVal Perm As PermissionInfo) As CheckFieldSecurityEventArgsBase
         Protected MustOverride Sub OnCheckFieldSecurity(ByVal e As CheckFieldSecurityEventArgsBase)
         Protected MustOverride ReadOnly Property AreCustomDescriptorsEvaluated() As Boolean
-        Protected MustOverride ReadOnly Property PropertyDescriptors() As PropertyDescriptorDictionary
+        Protected Friend MustOverride ReadOnly Property PropertyDescriptors() As PropertyDescriptorDictionary
 
         Public Overridable Property RequiredFields() As RequiredFieldsCollection
             Get
@@ -153,6 +154,25 @@ Namespace MicroFour.StrataFrame.Business
             Return BrokenRules.Count = 0
         End Function ' CheckRules
 
+        ''' <summary>
+        ''' The permission on a field, by its name: the signed-in user's for the field's permission
+        ''' key (granted where it has none), as the CheckFieldSecurity handlers leave it.
+        ''' </summary>
+        Public Function GetFieldPermission(ByVal FieldName As String) As PermissionInfo
+            Dim Field As System.Enum = Nothing
+            Dim CustomField As String = ""
+            If Not FieldEnums.TryGetValue(FieldName, Field) Then
+                Field = FieldEnums("CUSTOM_FIELD")
+                CustomField = FieldName
+            End If
+            Dim PermissionKey As String = Nothing
+            If Not FieldPermissionKeys.TryGetValue(FieldName, PermissionKey) Then PermissionKey = ""
+            Dim Perm As PermissionInfo = If(PermissionKey = "", PermissionInfo.Granted, CurrentUser.GetPermission(PermissionKey))
+            Dim e As CheckFieldSecurityEventArgsBase = CreateNewFieldSecurityEventArgs(Field, CustomField, PermissionKey, Perm)
+            OnCheckFieldSecurity(e)
+            Return e.Permission
+        End Function ' GetFieldPermission
+
         Protected Sub AddBrokenRule(ByVal Field As System.Enum, ByVal ErrorMessage As String)
             AddBrokenRule(Field.ToString(), ErrorMessage)
         End Sub ' AddBrokenRule
@@ -172,6 +192,43 @@ Namespace MicroFour.StrataFrame.Business
             AddBrokenRule(FieldName, ErrorMessageKey)
         End Sub ' AddBrokenRuleByKey
 
+    End Class
+
+    ''' <summary>
+    ''' Hands a form's binding the field descriptors of a business object in place of its
+    ''' properties.
+    ''' </summary>
+    Friend Class BusinessLayerTypeDescriptionProvider
+        Inherits TypeDescriptionProvider
+
+        Public Sub New()
+            MyBase.New(TypeDescriptor.GetProvider(GetType(Component)))
+        End Sub 'New
+
+        Public Overrides Function GetTypeDescriptor(ByVal objectType As System.Type, ByVal instance As Object) As ICustomTypeDescriptor
+            Dim Descriptor As ICustomTypeDescriptor = MyBase.GetTypeDescriptor(objectType, instance)
+            If instance Is Nothing Then Return Descriptor
+            Return New FieldsTypeDescriptor(Descriptor, CType(instance, BusinessLayer))
+        End Function ' GetTypeDescriptor
+    End Class
+
+    Friend Class FieldsTypeDescriptor
+        Inherits CustomTypeDescriptor
+
+        Private ReadOnly _BusinessObject As BusinessLayer
+
+        Public Sub New(ByVal parent As ICustomTypeDescriptor, ByVal BusinessObject As BusinessLayer)
+            MyBase.New(parent)
+            _BusinessObject = BusinessObject
+        End Sub 'New
+
+        Public Overrides Function GetProperties() As PropertyDescriptorCollection
+            Return New PropertyDescriptorCollection(_BusinessObject.PropertyDescriptors.Values.ToArray())
+        End Function ' GetProperties
+
+        Public Overrides Function GetProperties(ByVal attributes() As Attribute) As PropertyDescriptorCollection
+            Return GetProperties()
+        End Function ' GetProperties
     End Class
 
 End Namespace
