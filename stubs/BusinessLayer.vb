@@ -13,6 +13,7 @@ Namespace MicroFour.StrataFrame.Business
     <TypeDescriptionProvider(GetType(BusinessLayerTypeDescriptionProvider))>
     Public MustInherit Class BusinessLayer
         Inherits Component
+        Implements ISerializable
 
         Private _DataTable As DataTable
         Private _RequiredFields As New RequiredFieldsCollection()
@@ -25,9 +26,20 @@ Namespace MicroFour.StrataFrame.Business
             MyBase.New()
         End Sub 'New
 
+        ''' <summary>
+        ''' Restores the rows and the current row index that GetObjectData stored.
+        ''' </summary>
         Protected Sub New(ByVal info As SerializationInfo, ByVal context As StreamingContext)
             MyBase.New()
+            _DataTable = CType(info.GetValue("DataTable", GetType(DataTable)), DataTable)
+            CurrentRowIndex = info.GetInt32("CurrentRowIndex")
         End Sub 'New
+
+        ' GetObjectData
+        Public Overridable Sub GetObjectData(ByVal info As SerializationInfo, ByVal context As StreamingContext) Implements ISerializable.GetObjectData
+            info.AddValue("DataTable", _DataTable)
+            info.AddValue("CurrentRowIndex", CurrentRowIndex)
+        End Sub ' GetObjectData
 
         Protected MustOverride ReadOnly Property AllFieldNames() As String
         Public MustOverride ReadOnly Property Database() As String
