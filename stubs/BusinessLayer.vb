@@ -1,9 +1,6 @@
 ' Stand-in for the business-layer framework that CustomersBO is written on; that framework can't
 ' be had here. Its data access hands the SQL on to SQLite (Microsoft.Data.Sqlite) in place of
 ' SQL Server.
-Imports System.Runtime.Serialization
-Imports System.Text.RegularExpressions
-Imports Microsoft.Data.Sqlite
 
 Namespace MicroFour.StrataFrame.Business
 
