@@ -609,7 +609,7 @@ Public Class CustomersBO
         cust_Version = 19
         cust_Bin = 20
         CUSTOM_FIELD = 21
-    End Enum 'BusinessLayerFieldNames
+    End Enum 'CustomersBOFieldNames
 
 
     ' BusinessLayer Events
@@ -1035,11 +1035,11 @@ Public Class CustomersBO
 
     Private Sub CustomersBO_CheckRulesOnCurrentRow(ByVal e As CheckRulesEventArgs)
 
-    End Sub 'CustomerBO_CheckRulesOnCurrentRow
+    End Sub 'CustomersBO_CheckRulesOnCurrentRow
 
     Private Sub CustomersBO_SetDefaultValues()
 
-    End Sub 'CustomerBO_SetDefaultValues
+    End Sub 'CustomersBO_SetDefaultValues
 
 #End Region ' Business Object Rule Handlers
 
