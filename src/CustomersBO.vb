@@ -851,7 +851,7 @@ Public Class CustomersBO
 
 
         ' FIELD DB TYPES GETS ADDED HERE SO CAN IGNORE GENERATED CODE
-        _FieldDbTypes = New Dictionary(Of String, DbType)((CustomersBOFieldNames.CUSTOM_FIELD))
+        _FieldDbTypes = New Dictionary(Of String, DbType)(CustomersBOFieldNames.CUSTOM_FIELD)
         ' Dictionary.Add throws ArgumentException on a duplicate key. Inside the shared
         ' constructor that fails type initialization, and every later use of CustomersBO then
         ' throws TypeInitializationException.
@@ -908,7 +908,7 @@ Public Class CustomersBO
 
 
         'ADD FEILD LENGTHS HERE SO CAN IGNORE GENERATED CODE
-        _FieldLengths = New Dictionary(Of String, Integer)((CustomersBOFieldNames.CUSTOM_FIELD))
+        _FieldLengths = New Dictionary(Of String, Integer)(CustomersBOFieldNames.CUSTOM_FIELD)
         ' Columns without a character length carry 0, and cust_Bin carries -1. Keep the text
         ' lengths in step with the database column widths when those change.
         _FieldLengths.Add("cust_pk", 0)
@@ -934,7 +934,7 @@ Public Class CustomersBO
         _FieldLengths.Add("cust_Bin", -1)
 
         ' ADD FEILD DataTypeEnums HERE SO CAN IGNORE GENERATED CODE
-        _FieldNativeDbTypes = New Dictionary(Of String, Integer)((CustomersBOFieldNames.CUSTOM_FIELD))
+        _FieldNativeDbTypes = New Dictionary(Of String, Integer)(CustomersBOFieldNames.CUSTOM_FIELD)
         ' Fields that share a DbType above share a number here. A type change to a column needs
         ' both entries changed together.
         _FieldNativeDbTypes.Add("cust_pk", 8)
@@ -962,7 +962,7 @@ Public Class CustomersBO
 
 
         ' ADD PERMISSION KEYS HERE SO CAN IGNORE GENERATED CODE
-        _FieldPermissionKeys = New Dictionary(Of String, String)((CustomersBOFieldNames.CUSTOM_FIELD))
+        _FieldPermissionKeys = New Dictionary(Of String, String)(CustomersBOFieldNames.CUSTOM_FIELD)
 
     End Sub 'New
 
