@@ -824,7 +824,7 @@ Public Class CustomersBO
         _PropertyDescriptors.Add("cust_Bin", New FieldDescriptor(CustomersBOFieldNames.cust_Bin, GetType(Byte())))
 
         ' FIELD NAMES GETS ADDED HERE SO CAN IGNORE GENERATED CODE
-        _AllFieldsList = New List(Of String)(21)
+        _AllFieldsList = New List(Of String)(CustomersBOFieldNames.CUSTOM_FIELD)
         ' These are the same 21 names in the same order as the enum. AllFieldsList hands out this
         ' one shared list.
         _AllFieldsList.Add("cust_pk")
